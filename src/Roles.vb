@@ -3,8 +3,13 @@ Imports System.Data.SqlClient
 Imports System.Configuration
 
 Partial Public Class RolesHelper
+    Private CompanyId As Integer
     Private strConnectionAdminDB As String
     Private dr1 As SqlDataReader
+
+    Sub New()
+        strConnectionAdminDB = ConfigurationManager.ConnectionStrings.Item("AdminDBConnectionString").ConnectionString
+    End Sub
 
     ''' <summary>
     ''' Returns the ColumnSize that the reader's schema reports for the first selected column. For

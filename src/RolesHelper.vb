@@ -16,7 +16,7 @@ Partial Public Class RolesHelper
     ''' permission open to all four staff roles takes one definition insert and four grant inserts,
     ''' which is five round trips to the database.
     ''' </summary>
-    Private Sub ResetPermissions()
+    Public Sub ResetPermissions()
         CompanyId = SessionCompany.CompanyID
         ' TRUNCATE takes no WHERE clause, so every row in the table is removed whatever its
         ' CompanyId. It also restarts the identity at its seed, so identities returned by the

@@ -19,6 +19,36 @@ Partial Public Class SessionCurrentRole
         End Set
     End Property
 
+    Public Shared Property RoleLiveTab() As Boolean
+        Get
+            If System.Web.HttpContext.Current.Session(_RoleLiveTab) Is Nothing Then Return False
+            Return CType(System.Web.HttpContext.Current.Session(_RoleLiveTab), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            System.Web.HttpContext.Current.Session(_RoleLiveTab) = value
+        End Set
+    End Property
+
+    Public Shared Property RoleCertificateTab() As Boolean
+        Get
+            If System.Web.HttpContext.Current.Session(_RoleCertificateTab) Is Nothing Then Return False
+            Return CType(System.Web.HttpContext.Current.Session(_RoleCertificateTab), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            System.Web.HttpContext.Current.Session(_RoleCertificateTab) = value
+        End Set
+    End Property
+
+    Public Shared Property RoleSetupTab() As Boolean
+        Get
+            If System.Web.HttpContext.Current.Session(_RoleSetupTab) Is Nothing Then Return False
+            Return CType(System.Web.HttpContext.Current.Session(_RoleSetupTab), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            System.Web.HttpContext.Current.Session(_RoleSetupTab) = value
+        End Set
+    End Property
+
     Public Shared Property RoleCreateTab() As Boolean
         Get
             If System.Web.HttpContext.Current.Session(_RoleCreateTab) Is Nothing Then Return False
