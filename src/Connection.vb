@@ -17,16 +17,15 @@ Public Class Connection
             Dim _Cmd As New SqlCommand(sSQLString, cn)
             cn.Open()
 
-            dr = _Cmd.ExecuteReader()
+            dr = _Cmd.ExecuteReader(CommandBehavior.CloseConnection)
 
             Return True
         Catch ex As Exception
 
             ' The exception text is HTML-encoded before it is written into the page.
             HttpContext.Current.Response.Write(HttpUtility.HtmlEncode(ex.ToString()))
+            If cn IsNot Nothing Then cn.Close()
             Return False
-        Finally
-            cn.Close()
         End Try
 
     End Function

@@ -119,6 +119,7 @@ Public Class SessionCompanyTheme
                 cnCurrent.Open()
                 drCurRS = cmdCurrent.ExecuteReader()
                 If drCurRS.Read Then
+                    bFoundDepartment = True
                     If IsDBNull(drCurRS("TableLineInverseColor")) = False Then
                         AppearTableLineInverseColor = drCurRS("TableLineInverseColor")
                     End If

@@ -14,35 +14,35 @@ Public Class SessionTheme
     ''' These fields are used only as the keys for the session entries behind the properties below.
     ''' Nothing assigns them after initialisation.
     ''' </summary>
-    Private Shared _ThemeId As String = String.Empty
-    Private Shared _PageTitle As String = String.Empty
-    Private Shared _PageWidth As String = String.Empty
-    Private Shared _PageHeight As String = String.Empty
-    Private Shared _PageBarColor As String = String.Empty
-    Private Shared _HelpTextColor As String = String.Empty
-    Private Shared _InnerTableWidth As String = String.Empty
-    Private Shared _PageBgColor As String = String.Empty
-    Private Shared _MenuBgColor As String = String.Empty
-    Private Shared _TableBgColor As String = String.Empty
-    Private Shared _TableLineInverseColor As String = String.Empty
-    Private Shared _TableTitleBgColor As String = String.Empty
-    Private Shared _TableTitleTextColor As String = String.Empty
-    Private Shared _CourseTitleLinkColor As String = String.Empty
-    Private Shared _CourseTitleLinkHoverColor As String = String.Empty
-    Private Shared _FontSize As String = String.Empty
-    Private Shared _FontFamily As String = String.Empty
-    Private Shared _FontColor As String = String.Empty
-    Private Shared _MenuFontSize As String = String.Empty
-    Private Shared _MenuFontFamily As String = String.Empty
-    Private Shared _MenuFontColor As String = String.Empty
-    Private Shared _MenuFontHoverColor As String = String.Empty
-    Private Shared _MenuHoverBackgroundColor As String = String.Empty
-    Private Shared _MenuTextAlign As String = String.Empty
-    Private Shared _MenuTextLetterSpacing As String = String.Empty
-    Private Shared _MenuBorderColor As String = String.Empty
-    Private Shared _MenuBackgroundColor As String = String.Empty
-    Private Shared _MenuSelectedFontColor As String = String.Empty
-    Private Shared _MenuSelectedBackgroundColor As String = String.Empty
+    Private Shared _ThemeId As String = "ThemeId"
+    Private Shared _PageTitle As String = "PageTitle"
+    Private Shared _PageWidth As String = "PageWidth"
+    Private Shared _PageHeight As String = "PageHeight"
+    Private Shared _PageBarColor As String = "PageBarColor"
+    Private Shared _HelpTextColor As String = "HelpTextColor"
+    Private Shared _InnerTableWidth As String = "InnerTableWidth"
+    Private Shared _PageBgColor As String = "PageBgColor"
+    Private Shared _MenuBgColor As String = "MenuBgColor"
+    Private Shared _TableBgColor As String = "TableBgColor"
+    Private Shared _TableLineInverseColor As String = "TableLineInverseColor"
+    Private Shared _TableTitleBgColor As String = "TableTitleBgColor"
+    Private Shared _TableTitleTextColor As String = "TableTitleTextColor"
+    Private Shared _CourseTitleLinkColor As String = "CourseTitleLinkColor"
+    Private Shared _CourseTitleLinkHoverColor As String = "CourseTitleLinkHoverColor"
+    Private Shared _FontSize As String = "FontSize"
+    Private Shared _FontFamily As String = "FontFamily"
+    Private Shared _FontColor As String = "FontColor"
+    Private Shared _MenuFontSize As String = "MenuFontSize"
+    Private Shared _MenuFontFamily As String = "MenuFontFamily"
+    Private Shared _MenuFontColor As String = "MenuFontColor"
+    Private Shared _MenuFontHoverColor As String = "MenuFontHoverColor"
+    Private Shared _MenuHoverBackgroundColor As String = "MenuHoverBackgroundColor"
+    Private Shared _MenuTextAlign As String = "MenuTextAlign"
+    Private Shared _MenuTextLetterSpacing As String = "MenuTextLetterSpacing"
+    Private Shared _MenuBorderColor As String = "MenuBorderColor"
+    Private Shared _MenuBackgroundColor As String = "MenuBackgroundColor"
+    Private Shared _MenuSelectedFontColor As String = "MenuSelectedFontColor"
+    Private Shared _MenuSelectedBackgroundColor As String = "MenuSelectedBackgroundColor"
 
     ''' <summary>
     ''' Fills the visitor's theme values in three tiers: first the row whose ThemeAssign matches the

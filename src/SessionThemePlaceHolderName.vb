@@ -508,10 +508,10 @@ Public Class SessionThemePlaceHolderName
                     StudentListNameforCourseCaseType = sReader("StudentListNameforCourseCaseType")
                 End If
 
-                If IsDBNull(sReader("StudentListNameforCompetence")) Then
+                If IsDBNull(sReader("StudentListNameforCompetency")) Then
                     StudentListNameforCompetency = STUDENTLIST_NAME_FOR_Competency
                 Else
-                    StudentListNameforCompetency = sReader("StudentListNameforCompetence")
+                    StudentListNameforCompetency = sReader("StudentListNameforCompetency")
                 End If
 
                 If IsDBNull(sReader("StudentListNameforSkills")) Then
@@ -629,10 +629,10 @@ Public Class SessionThemePlaceHolderName
                         StudentListNameforCourseCaseType = sReader2("StudentListNameforCourseCaseType")
                     End If
 
-                    If IsDBNull(sReader2("StudentListNameforCompetence")) Then
+                    If IsDBNull(sReader2("StudentListNameforCompetency")) Then
                         StudentListNameforCompetency = STUDENTLIST_NAME_FOR_Competency
                     Else
-                        StudentListNameforCompetency = sReader2("StudentListNameforCompetence")
+                        StudentListNameforCompetency = sReader2("StudentListNameforCompetency")
                     End If
 
                     If IsDBNull(sReader2("StudentListNameforSkills")) Then

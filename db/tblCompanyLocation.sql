@@ -1,0 +1,22 @@
+CREATE TABLE [dbo].[tblCompanyLocation](
+	[CompanyId] [int] NULL,
+	[AdminUserID] [nvarchar](50) NULL,
+	[CompanyURL] [nvarchar](255) NULL,
+	[AdminFirstName] [nvarchar](50) NULL,
+	[AdminLastName] [nvarchar](50) NULL,
+	[NumberofLevels] [smallint] NULL,
+	[DepartmentLabel] [nvarchar](50) NULL,
+	[SectionLabel] [nvarchar](50) NULL,
+	[GroupLabel] [nvarchar](50) NULL,
+	[LocationLabel] [nvarchar](50) NULL,
+	[TitleTextURL] [nvarchar](255) NULL,
+	[TitleHasImage] [bit] NULL,
+	[TitleImageURL] [nvarchar](255) NULL,
+	[TitleImageBackColor] [nvarchar](20) NULL,
+	[TitleImageFontColor] [nvarchar](20) NULL,
+	[MenuBgColor] [nvarchar](20) NULL,
+	[FAQText] [nvarchar](255) NULL,
+	[FAQTextURL] [nvarchar](255) NULL,
+	[FAQFontColor] [nvarchar](20) NULL
+) ON [PRIMARY]
+GO

@@ -1,0 +1,5 @@
+CREATE TABLE [dbo].[tblStudentRoles](
+	[StudentIdPrimary] [int] NULL,
+	[RoleId] [int] NULL
+) ON [PRIMARY]
+GO
