@@ -43,5 +43,13 @@ Public Module Db
             Exec("DELETE FROM " & Path.GetFileNameWithoutExtension(script))
         Next
     End Sub
+    ''' <summary>Company 7 with its location, password recovery and organisation rows.</summary>
+    Public Sub Company()
+        Clear()
+        Exec("INSERT INTO tblCompany (CompanyId, CompanyName, MasterLoginName, MasterLoginPassword, FolderName, HostingType, SMTPLocation) VALUES (7, 'Acme', 'master', 'secret', 'acme', 'Hosted', 'smtp.acme.example')")
+        Exec("INSERT INTO tblCompanyLocation (CompanyId, AdminUserID, CompanyURL, AdminFirstName, AdminLastName, NumberofLevels, DepartmentLabel, SectionLabel, GroupLabel, LocationLabel) VALUES (7, 'adm1', 'http://acme.example', 'Ann', 'Lee', 3, 'Division', 'Section', 'Group', 'Site')")
+        Exec("INSERT INTO tblPasswordRecovery (CompanyId, eMailAddress, RecoverySubject, RecoveryBody) VALUES (7, 'help@acme.example', 'Reset', 'Your password')")
+        Exec("INSERT INTO tblSetupOrganization (NumberOflevels, DepartmentLabel, UnitLabel, TeamLabel, UseOrganizationHierarchy, UseParentChild) VALUES (4, 'Bureau', 'Unit', 'Team', 1, 0)")
+    End Sub
 
 End Module
