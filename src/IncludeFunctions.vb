@@ -1094,7 +1094,7 @@ Public Class IncludeFunctions
         Dim MyFSO, sPath
         Dim sMenu
 
-        MyFSO = Server.CreateObject("Scripting.FileSystemObject")
+        MyFSO = CreateObject("Scripting.FileSystemObject")
         sPath = Server.MapPath("AdminVideo.asp") '  Checking this file to see if a DEMO Video has been loaded
         If MyFSO.FileExists(sPath) = True Then
             sMenu = "	<tr><td colspan = '20' align = 'right'><a href='AdminVideo.asp'><img src='../images/Video_small.png' align='middle' border='0'/></a>" & vbCrLf

@@ -27,7 +27,7 @@ Public Class IncludeFunctions2
     Function AddName(ByVal Text As Object, ByVal frmAppearInnerTableWidthSub As Object, ByVal sVideoFileName As Object) As String
 
         Dim fso As Object
-        fso = Server.CreateObject("Scripting.FileSystemObject")
+        fso = CreateObject("Scripting.FileSystemObject")
 
         Dim fileSpec As Object
         ' MapPath with a relative name resolves against the requesting page's folder, so the
@@ -54,7 +54,7 @@ Public Class IncludeFunctions2
     Function WriteHeaderV2(ByVal MenuName As String, ByRef frmPageWidth As Short, ByRef frmPageHeight As Short, ByRef frmAppearInnerTableWidthSub As String, ByRef frmAppearMenuBgColorSub As String, ByVal frmPrinter As String, ByRef frmPageTitle As String, ByVal PrinterFriendly As String, ByVal StudentIdPrimary As String, ByVal RoleId As String, Optional ByVal RelativeFolder As String = "../", Optional ByVal ChoiceOfMenu As String = "Content") As String
 
         Dim fso As Object
-        fso = Server.CreateObject("Scripting.FileSystemObject")
+        fso = CreateObject("Scripting.FileSystemObject")
 
         Dim fileSpec As String
         fileSpec = Server.MapPath("AdminVideo.asp")

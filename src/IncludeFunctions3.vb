@@ -24,7 +24,7 @@ Public Class IncludeFunctions3
 
     Public Function AddName(ByVal Text, ByVal frmAppearInnerTableWidthSub, ByVal sVideoFileName) As String
         Dim AddNameReturn, objFSO, sFilePath
-        objFSO = Server.CreateObject("Scripting.FileSystemObject")
+        objFSO = CreateObject("Scripting.FileSystemObject")
         sFilePath = Server.MapPath("AdminVideo.asp")
         If objFSO.FileExists(sFilePath) Then
             AddNameReturn = vbTab & "<tr><td colspan = '20' align = 'right'><a href='AdminVideo.asp'><img src='../images/Video_small.png' align='middle' border='0'/></a>" & vbNewLine
@@ -56,7 +56,7 @@ Public Class IncludeFunctions3
         Dim objFSO
         Dim sFilePath As String
 
-        objFSO = Server.CreateObject("Scripting.FileSystemObject")
+        objFSO = CreateObject("Scripting.FileSystemObject")
         sFilePath = Server.MapPath("AdminVideo.asp")
 
         Dim WriteHeaderReturn As String = Nothing
