@@ -16,6 +16,7 @@ Public Class TdsSession
 
     Public Sub New(client As TcpClient)
         Me.client = client
+        client.NoDelay = True
         stream = client.GetStream()
     End Sub
 
