@@ -59,7 +59,7 @@ Public Class HeaderMenu
     ''' and height restart at 900 and 800, and the four table colours restart at the defaults below,
     ''' whatever the caller passed in. frmPageTitleSub and frmAppearInnerTableWidthSub are not
     ''' reset, so the caller's values survive unless the theme row supplies a non-null one. There is
-    ''' no Try, so a database error propagates to the caller.
+    ''' no Catch, so a database error propagates to the caller.
     ''' </summary>
     Public Function WriteStyleSheetsAdmin(ByRef frmAppearPageWidthSub As Short, _
                                      ByRef frmAppearPageHeightSub As Short, _
@@ -170,6 +170,7 @@ Public Class HeaderMenu
         ' SessionCompany.CompanyID scopes the theme to the current company, so the session must
         ' hold it before this method runs.
         cmd1.Parameters.AddWithValue("CompanyId", SessionCompany.CompanyID)
+        Try
         cn1.Open()
         dr1 = cmd1.ExecuteReader()
         ' Only one row is read. A role row that exists but has every column null still counts as
@@ -183,9 +184,8 @@ Public Class HeaderMenu
             End If
             If Not IsDBNull(dr1("PageWidth")) Then
                 ' PageWidth and PageHeight are narrowed to Short by implicit conversion. A stored
-                ' value outside -32768 to 32767 throws OverflowException here. No Try/Finally
-                ' surrounds this block, so the Close calls further down are skipped when any read
-                ' throws.
+                ' value outside -32768 to 32767 throws OverflowException here. The Finally
+                ' further down still closes the reader and connection when any read throws.
                 frmAppearPageWidthSub = dr1("PageWidth")
             End If
             If Not IsDBNull(dr1("PageHeight")) Then
@@ -409,10 +409,12 @@ Public Class HeaderMenu
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         'CLOSE READER
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        dr1.Close()
+        Finally
+        If dr1 IsNot Nothing Then dr1.Close()
         ' Both branches reach this point. It closes whichever reader ended up open, role or
         ' fallback, and the connection with it.
         cn1.Close()
+        End Try
 
         ' Any FontSize or MenuFontSize read from the theme is replaced here. Every font-size
         ' written below is therefore Small, and the theme's size columns have no effect on the
@@ -551,7 +553,7 @@ Public Class HeaderMenu
         strPageTitleSub = strPageTitleSub & "         padding: 5px 0px;" & vbCr
         strPageTitleSub = strPageTitleSub & "         background: white;" & vbCr
         strPageTitleSub = strPageTitleSub & "         text-decoration:none;" & vbCr
-        strPageTitleSub = strPageTitleSub & "         color:######0033;;" & vbCr
+        strPageTitleSub = strPageTitleSub & "         color:#003;" & vbCr
         strPageTitleSub = strPageTitleSub & " }" & vbCr
 
         strPageTitleSub = strPageTitleSub & " ul#nav a:hover"
@@ -587,7 +589,7 @@ Public Class HeaderMenu
             strPageTitleSub = strPageTitleSub & "           text-decoration: none;" & vbCr
             strPageTitleSub = strPageTitleSub & "           color: #666" & vbCr
             strPageTitleSub = strPageTitleSub & "       }" & vbCr
-            strPageTitleSub = strPageTitleSub & vbTab & "ul#Topnav a:hover{" & vbCr
+            strPageTitleSub = strPageTitleSub & vbTab & "ul#Topnav a:hover" & vbCr
             strPageTitleSub = strPageTitleSub & vbTab & vbTab & vbTab & vbTab & "{" & vbCr
             strPageTitleSub = strPageTitleSub & vbTab & vbTab & vbTab & vbTab & vbTab & "background: " & AppearMenuHoverBackgroundColor & ";" & vbCr
             strPageTitleSub = strPageTitleSub & vbTab & vbTab & vbTab & vbTab & vbTab & "color: " & AppearMenuFontHoverColor & vbCr
@@ -959,8 +961,8 @@ Public Class HeaderMenu
         strPageTitleSub = strPageTitleSub & vbTab & vbTab & "font-size: 1.1em;" & vbCr
         strPageTitleSub = strPageTitleSub & vbTab & vbTab & "font-style: normal;" & vbCr
         strPageTitleSub = strPageTitleSub & vbTab & "}" & vbTab & vbTab & vbCr
-        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp  TR.white_line {background-color:'" & AppearTableBgColor & "'}" & vbCr
-        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp TR.inverse_line {background-color:'" & AppearTableLineInverseColor & "'}" & vbCr
+        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp  TR.white_line {background-color:" & AppearTableBgColor & "}" & vbCr
+        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp TR.inverse_line {background-color:" & AppearTableLineInverseColor & "}" & vbCr
 
         ' Calander
         strPageTitleSub = strPageTitleSub & "#Contemp .MyCalendar .ajax__calendar_container" & vbCr
@@ -1178,7 +1180,7 @@ Public Class HeaderMenu
         strPageTitleSub = strPageTitleSub & ".pad3 { padding:3px; }" & vbCr
         strPageTitleSub = strPageTitleSub & "TEXTAREA, INPUT[type='text'] { font-family:Helvetica Neue, Lucida Grande, Segoe UI, Arial, Helvetica, Verdana, sans-serif; }" & vbCr
 
-        strPageTitleSub = strPageTitleSub & ".outerpanelclass {margin: 0 auto;text-align:left;padding:5px;width=" & frmAppearPageWidthSub & "}" & vbCr
+        strPageTitleSub = strPageTitleSub & ".outerpanelclass {margin: 0 auto;text-align:left;padding:5px;width:" & frmAppearPageWidthSub & "px}" & vbCr
 
         ' radgridclass restyles Telerik RadGrid parts. Header, filter row, rows, edit row and
         ' pager all take the theme table colours.
@@ -1495,7 +1497,7 @@ Public Class HeaderMenu
             End If
 
         Catch ex As Exception
-            MsgBox("The tblTheme does not exist, or has not been set up corectly." & _
+            System.Diagnostics.Trace.TraceError("The tblTheme does not exist, or has not been set up corectly." & _
                            "<BR><BR>" & _
                            ex.ToString)
             ' Response.End stops the request by throwing. The Finally below still runs, and
@@ -1505,7 +1507,7 @@ Public Class HeaderMenu
         Finally
             ' Closes the shared reader and connection on every path, including after Response.End,
             ' so a later method on this instance can open cn1 again.
-            dr1.Close()
+            If dr1 IsNot Nothing Then dr1.Close()
             cn1.Close()
         End Try
 
@@ -1601,7 +1603,7 @@ Public Class HeaderMenu
         strPageTitleSub = strPageTitleSub & " ul#nav" & vbCrLf
         strPageTitleSub = strPageTitleSub & " { " & vbCrLf
         strPageTitleSub = strPageTitleSub & vbTab & "        margin-left:80px;" & vbCrLf
-        strPageTitleSub = strPageTitleSub & vbTab & "        width:100%px;" & vbCrLf
+        strPageTitleSub = strPageTitleSub & vbTab & "        width:100%;" & vbCrLf
         strPageTitleSub = strPageTitleSub & vbTab & "        height:8px;" & vbCrLf
         strPageTitleSub = strPageTitleSub & " }" & vbCrLf
         ' These rules target the Telerik RadMenu used by the header. !important lets them override
@@ -1701,7 +1703,7 @@ Public Class HeaderMenu
             strPageTitleSub = strPageTitleSub & "           border: 1px solid #e5eff8" & vbCrLf
             strPageTitleSub = strPageTitleSub & "           }" & vbCrLf
             strPageTitleSub = strPageTitleSub & vbTab & "ul#Topnav a{float:left;width: 7em;padding: 5px 0;background: #E7F1F8;text-decoration:none;color: #666}" & vbCrLf
-            strPageTitleSub = strPageTitleSub & vbTab & "ul#Topnav a:hover{" & vbCrLf
+            strPageTitleSub = strPageTitleSub & vbTab & "ul#Topnav a:hover" & vbCrLf
             strPageTitleSub = strPageTitleSub & vbTab & vbTab & vbTab & vbTab & "{" & vbCrLf
             strPageTitleSub = strPageTitleSub & vbTab & vbTab & vbTab & vbTab & vbTab & "background: " & AppearMenuHoverBackgroundColor & ";" & vbCrLf
             strPageTitleSub = strPageTitleSub & vbTab & vbTab & vbTab & vbTab & vbTab & "color: " & AppearMenuFontHoverColor & vbCrLf
@@ -2020,8 +2022,8 @@ Public Class HeaderMenu
         strPageTitleSub = strPageTitleSub & vbTab & vbTab & "font-size: 1.1em;" & vbCrLf
         strPageTitleSub = strPageTitleSub & vbTab & vbTab & "font-style: normal;" & vbCrLf
         strPageTitleSub = strPageTitleSub & vbTab & "}" & vbTab & vbTab & vbCrLf
-        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp  TR.white_line {background-color:'" & AppearTableBgColor & "'}" & vbCrLf
-        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp TR.inverse_line {background-color:'" & AppearTableLineInverseColor & "'}" & vbCrLf
+        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp  TR.white_line {background-color:" & AppearTableBgColor & "}" & vbCrLf
+        strPageTitleSub = strPageTitleSub & vbTab & "#Contemp TR.inverse_line {background-color:" & AppearTableLineInverseColor & "}" & vbCrLf
 
 
         ' Calander
@@ -2216,7 +2218,7 @@ Public Class HeaderMenu
         strPageTitleSub = strPageTitleSub & ".pad3 { padding:3px; }" & vbCr
         strPageTitleSub = strPageTitleSub & "TEXTAREA, INPUT[type='text'] { font-family:Helvetica Neue, Lucida Grande, Segoe UI, Arial, Helvetica, Verdana, sans-serif; }" & vbCr
 
-        strPageTitleSub = strPageTitleSub & ".outerpanelclass {margin: 0 auto;text-align:left;padding:5px;width=" & frmAppearPageWidthSub & "}" & vbCr
+        strPageTitleSub = strPageTitleSub & ".outerpanelclass {margin: 0 auto;text-align:left;padding:5px;width:" & frmAppearPageWidthSub & "px}" & vbCr
         strPageTitleSub = strPageTitleSub & ".panelleftgridcolor{    text-align:left;padding:10px;border:1px solid black;background:" & AppearTableTitleBgColor & "}" & vbCr
         strPageTitleSub = strPageTitleSub & vbTab & "</style>" & vbCrLf
         strPageTitleSub = strPageTitleSub & vbCrLf
@@ -2240,6 +2242,7 @@ Public Class HeaderMenu
         Dim iSQL As String = String.Empty
         ' Opens the shared connection, which throws if an earlier call left it open.
         cn1.Open()
+        Try
         ' In Visual Basic, comparing Nothing with String.Empty gives True, so a Nothing id counts
         ' as empty. sStudentId takes priority when both ids are given.
         If Not sStudentId = String.Empty Then
@@ -2255,11 +2258,16 @@ Public Class HeaderMenu
             cmd1.commandtext = "SELECT StudentId FROM tblStudent WHERE StudentIdPrimary = @StudentIdPrimary AND CompanyId = @CompanyId"
             cmd1.Parameters.AddWithValue("@StudentIdPrimary", StudentIdPrimary)
             cmd1.Parameters.AddWithValue("@CompanyId", CompanyId)
-            SessionCompany.StudentId = cmd1.ExecuteScalar
+            Dim oStudentId = cmd1.ExecuteScalar
+            SessionCompany.StudentId = oStudentId
+            ' The delete and insert below key on the student id found here.
+            sStudentId = Convert.ToString(oStudentId)
         End If
-        ' No Try surrounds this block. If either lookup throws, cn1 stays open, and the next
-        ' method that opens it on this instance fails.
-        cn1.Close()
+        ' The Finally closes cn1 even if either lookup throws, so the next method that opens it
+        ' on this instance can still do so.
+        Finally
+            cn1.Close()
+        End Try
 
         ' The value administratordefault, in any letter case, skips the role rewrite and leaves
         ' any existing tblCurrentRole row in place. RoleId is not trimmed here, so a value with
@@ -2281,9 +2289,8 @@ Public Class HeaderMenu
                     cmd2.CommandType = CommandType.Text
                     cmd2.CommandText = iSQL.ToString
                     ' If() sends an empty string instead of Nothing, so the statement always has
-                    ' both parameters. The delete keys on the sStudentId argument, not on the id
-                    ' looked up above. When only StudentIdPrimary was supplied, it targets rows
-                    ' whose StudentId is empty rather than that student's rows.
+                    ' both parameters. The delete keys on sStudentId, which holds the id looked
+                    ' up above when only StudentIdPrimary was supplied.
                     cmd2.Parameters.AddWithValue("@StudentId", If(sStudentId, String.Empty))
                     ' The delete scopes by SessionCompany.CompanyID, while the lookup above used
                     ' the CompanyId argument. The two must hold the same company for the lookup
@@ -2296,9 +2303,8 @@ Public Class HeaderMenu
                 End Using
             End Using
 
-            ' The new row is written only when sStudentId was given. A call with only
-            ' StudentIdPrimary adds nothing, and the delete above did not touch that student's
-            ' rows either.
+            ' The new row is written only when a student id was given or found. A call whose
+            ' StudentIdPrimary matches no student adds nothing.
             If Not sStudentId = String.Empty Then
                 ' Insert New Roll Assignment
                 iSQL = "INSERT INTO tblCurrentRole "
@@ -2351,6 +2357,7 @@ Public Class HeaderMenu
         ' Same id lookup as AssignAllRolesAndThemesV1, on the shared connection and with the same
         ' open-state rule.
         cn1.Open()
+        Try
         If Not sStudentId = String.Empty Then
             cmd1.Parameters.Clear()
             cmd1.commandtext = "SELECT StudentIdPrimary FROM tblStudent WHERE StudentId = @StudentId AND CompanyId = @CompanyId"
@@ -2363,8 +2370,11 @@ Public Class HeaderMenu
             cmd1.Parameters.AddWithValue("@StudentIdPrimary", StudentIdPrimary)
             cmd1.Parameters.AddWithValue("@CompanyId", CompanyId)
             SessionCompany.StudentId = cmd1.ExecuteScalar
+            sStudentId = SessionCompany.StudentId
         End If
-        cn1.Close()
+        Finally
+            cn1.Close()
+        End Try
 
         ' The comparison is untrimmed, so only an exact administratordefault, in any case, skips
         ' the rewrite.
@@ -2374,8 +2384,8 @@ Public Class HeaderMenu
                                 " where StudentId = @StudentId" & _
                                 " and CompanyId = @CompanyId"
 
-            ' Same delete as AssignAllRolesAndThemesV1, keyed on the sStudentId argument and the
-            ' session's company.
+            ' Same delete as AssignAllRolesAndThemesV1, keyed on sStudentId and the session's
+            ' company.
             Using cn2 As New SqlConnection(ConfigurationManager.ConnectionStrings("AdminDBConnectionString").ConnectionString)
                 Using cmd2 As SqlCommand = cn2.CreateCommand()
                     cmd2.CommandType = CommandType.Text
@@ -2438,6 +2448,7 @@ Public Class HeaderMenu
                                                 ByVal RoleId As String, _
                                                 ByVal CompanyId As String) As Boolean
         cn1.Open()
+        Try
         If Not sStudentId = String.Empty Then
             cmd1.Parameters.Clear()
             cmd1.commandtext = "SELECT StudentIdPrimary FROM tblStudent WHERE StudentId = @StudentId AND CompanyId = @CompanyId"
@@ -2450,8 +2461,11 @@ Public Class HeaderMenu
             cmd1.Parameters.AddWithValue("@StudentIdPrimary", StudentIdPrimary)
             cmd1.Parameters.AddWithValue("@CompanyId", CompanyId)
             SessionCompany.StudentId = cmd1.ExecuteScalar
+            sStudentId = SessionCompany.StudentId
         End If
-        cn1.Close()
+        Finally
+            cn1.Close()
+        End Try
 
         ' Trim lets a padded value such as ' AdministratorDefault ' match. A Nothing RoleId throws
         ' NullReferenceException here, while the comparisons in AssignAllRolesAndThemesV1 and V2
