@@ -195,6 +195,7 @@ Public Class IncludeFunctions2
             ' cn1 must be closed again before the next call, because Open on a connection that is
             ' already open throws.
             cn1.Open()
+            Try
             dr1 = cmd1.ExecuteReader()
             bStudent = True
             Do While dr1.Read()
@@ -207,8 +208,10 @@ Public Class IncludeFunctions2
             Loop
 
 
-            dr1.Close()
-            cn1.Close()
+            Finally
+                If dr1 IsNot Nothing Then dr1.Close()
+                cn1.Close()
+            End Try
 
         End If
         ' Help is written only when bHelp is set.
@@ -384,14 +387,17 @@ Public Class IncludeFunctions2
 
 
         cn.Open()
+        Try
         cmd.commandtext = SQL
         dr = cmd.ExecuteReader
         Do While dr.Read()
             ' Each row overwrites result, so with several rows the last one wins.
             result = dr(0).ToString
         Loop
-        dr.Close()
-        cn.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cn.Close()
+        End Try
 
         Return result
     End Function
