@@ -76,9 +76,9 @@ Public Class IncludeFunctions3
         WriteHeaderReturn = WriteHeaderReturn & " <td width='" & frmPageWidth & "' height= '110' background='" & SessionCompany.CompanyURL & "/Setup2/HeaderImages/Top_banner.jpg' bgcolor='#99CC33' valign = 'bottom'>"
         If SessionCompanyTheme.TitleHasImage = "True" Then
             If SessionCompanyTheme.TitleImageBackColor <> "" Then
-                WriteHeaderReturn = WriteHeaderReturn & "            <tr><td width='" & frmPageWidth & "' height= '0' background='#000' valign = 'bottom'>" & vbNewLine
+                WriteHeaderReturn = WriteHeaderReturn & "            <tr><td width='" & frmPageWidth & "' height= '0' bgcolor='" & SessionCompanyTheme.TitleImageBackColor & "' valign = 'bottom'>" & vbNewLine
             Else
-                WriteHeaderReturn = WriteHeaderReturn & "            <tr><td width='" & frmPageWidth & "' height= '0' background='#000' valign = 'bottom'>" & vbNewLine
+                WriteHeaderReturn = WriteHeaderReturn & "            <tr><td width='" & frmPageWidth & "' height= '0' bgcolor='#000' valign = 'bottom'>" & vbNewLine
             End If
             If SessionCompanyTheme.TitleTextURL <> "" Then
                 WriteHeaderReturn += "                <a href='" & Session("TitleTextURL") & "'>" & vbNewLine
@@ -293,15 +293,16 @@ Public Class IncludeFunctions3
 
 
             cn1.Open()
+            Try
+                dr1 = cmd1.ExecuteReader
 
-            dr1 = cmd1.ExecuteReader
-
-            While dr1.Read()
-                sUser = dr1.Item("NAME")
-            End While
-
-            dr1.Close()
-            cn1.Close()
+                While dr1.Read()
+                    sUser = dr1.Item("NAME")
+                End While
+            Finally
+                If dr1 IsNot Nothing Then dr1.Close()
+                cn1.Close()
+            End Try
         End If
 
         If SessionCompany.StudentId <> String.Empty And SessionCompany.RoleId <> String.Empty And IsNumeric(SessionCompany.RoleId) Then
@@ -322,6 +323,7 @@ Public Class IncludeFunctions3
             cmd1.Parameters.AddWithValue("@CompanyId", SessionCompany.CompanyID)
 
             cn1.Open()
+            Try
 
             dr2 = cmd1.ExecuteReader
 
@@ -393,8 +395,10 @@ Public Class IncludeFunctions3
                 End If
 
             End If
-            dr2.Close()
-            cn1.Close()
+            Finally
+                If dr2 IsNot Nothing Then dr2.Close()
+                cn1.Close()
+            End Try
         End If
 
 
@@ -502,6 +506,7 @@ Public Class IncludeFunctions3
 
         Dim sExists As String = Nothing
         cn3.Open()
+        Try
         cmd3.commandtext = "SELECT count(1) FROM tblRoles_RolePermissions WHERE PermissionName = @PermissionName and RoleName = @RoleName and CompanyId = @CompanyId"
         cmd3.Parameters.AddWithValue("@PermissionName", RolePermission & "")
         cmd3.Parameters.AddWithValue("@RoleName", SessionCompany.LoginType & "")
@@ -514,7 +519,9 @@ Public Class IncludeFunctions3
         End While
 
         dr1.Close()
-        cn3.Close()
+        Finally
+            cn3.Close()
+        End Try
 
         If sExists > 0 Then
             Return True
@@ -533,6 +540,7 @@ Public Class IncludeFunctions3
 
         Dim iTemp As String = Nothing
         cn3.Open()
+        Try
         cmd3.commandtext = SQL
         dr2 = cmd3.ExecuteReader
 
@@ -541,7 +549,9 @@ Public Class IncludeFunctions3
         End While
 
         dr2.Close()
-        cn3.Close()
+        Finally
+            cn3.Close()
+        End Try
 
         Return iTemp
 
