@@ -23,6 +23,7 @@ Public Class Login
 
         studentcnn = New SqlClient.SqlConnection(connectionString)
         studentcnn.Open()
+        Try
 
         ' LCase lets "Admin" or "ADMIN" match. A non-empty StudentIdPrimary sends even admin
         ' logins down the session path.
@@ -44,8 +45,10 @@ Public Class Login
         End If
 
 
-        studentcnn.Close()
-        studentcnn.Dispose()
+        Finally
+            studentcnn.Close()
+            studentcnn.Dispose()
+        End Try
 
         Return sStudentId
     End Function
