@@ -18,16 +18,15 @@ Partial Public Class RolesHelper
     ''' </summary>
     Public Sub ResetPermissions()
         CompanyId = SessionCompany.CompanyID
-        ' TRUNCATE takes no WHERE clause, so every row in the table is removed whatever its
-        ' CompanyId. It also restarts the identity at its seed, so identities returned by the
-        ' inserts below begin again from the seed on every run. SQL Server refuses TRUNCATE on a
-        ' table that a foreign key references, even when the referencing table is empty.
-        ExecuteSQL("Truncate table tblRolePermissions")
-        ' The grants are emptied as well, so no old grant row is left pointing at an identity
-        ' value that the truncate above makes available again. Rerunning the method clears both
+        ' Only the rows whose CompanyId is the session's company are removed; rows of other
+        ' companies stay. The identity is not restarted, so identities returned by the inserts
+        ' below keep counting up from the last value used.
+        ExecuteSQL("Delete from tblRolePermissions where CompanyId = " & CompanyId)
+        ' The company's grants are emptied as well, so no old grant row is left pointing at a
+        ' definition removed above. Rerunning the method clears the company's rows in both
         ' tables and writes the full set again, which also makes a rerun the way to recover a set
         ' that stopped partway.
-        ExecuteSQL("Truncate table tblRoles_RolePermissions")
+        ExecuteSQL("Delete from tblRoles_RolePermissions where CompanyId = " & CompanyId)
         ' Shared column list and VALUES keyword for every definition row. The five flags after
         ' appliestowhatcode are in the order admin, supervisor, instructor, fto, student.
         ' appliestowhatcode holds the area text ('Tabs', 'Organization', 'Students', and so on),

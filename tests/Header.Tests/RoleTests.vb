@@ -103,15 +103,18 @@ Public Class RoleTests
         AspNetHost.Run(Function()
                            Db.Company()
                            Db.Exec("INSERT INTO tblRolePermissions (PermissionName, CompanyId) VALUES ('Stale', 7)")
+                           Db.Exec("INSERT INTO tblRolePermissions (PermissionName, CompanyId) VALUES ('OtherCompany', 8)")
+                           Db.Exec("INSERT INTO tblRoles_RolePermissions (CompanyId, RoleId, RolePermissionId, RoleName, PermissionName, IsOn) VALUES (8, 1, 2, 'Admin', 'OtherCompany', 1)")
                            SessionCompany.CompanyID = "7"
                            Call New RolesHelper().ResetPermissions()
                            Assert.AreEqual(0, Db.Scalar("SELECT count(1) FROM tblRolePermissions WHERE PermissionName = 'Stale'"))
-                           Assert.AreEqual(1, Db.Scalar("SELECT RolePermissionId FROM tblRolePermissions WHERE PermissionName = 'AdministratorTab'"))
+                           Assert.AreEqual(1, Db.Scalar("SELECT count(1) FROM tblRolePermissions WHERE PermissionName = 'OtherCompany'"))
+                           Assert.AreEqual(1, Db.Scalar("SELECT count(1) FROM tblRoles_RolePermissions WHERE PermissionName = 'OtherCompany'"))
                            Dim grants = "SELECT IsOn FROM tblRoles_RolePermissions WHERE PermissionName = 'RoleStudentsAddOtherOrganization' AND RoleName = @p0"
                            Assert.AreEqual(False, Db.Scalar(grants, "FTO"))
                            Assert.AreEqual(True, Db.Scalar(grants, "Instructor"))
                            Assert.AreEqual(0, Db.Scalar("SELECT count(1) FROM tblRoles_RolePermissions WHERE PermissionName = 'DepartmentTab'"))
-                           Assert.AreEqual(0, Db.Scalar("SELECT count(1) FROM tblRoles_RolePermissions g INNER JOIN tblRolePermissions d ON g.RolePermissionId = d.RolePermissionId WHERE g.PermissionName <> d.PermissionName OR g.CompanyId <> 7"))
+                           Assert.AreEqual(0, Db.Scalar("SELECT count(1) FROM tblRoles_RolePermissions g INNER JOIN tblRolePermissions d ON g.RolePermissionId = d.RolePermissionId WHERE g.PermissionName <> d.PermissionName OR g.CompanyId <> d.CompanyId"))
                            Assert.Greater(CInt(Db.Scalar("SELECT count(1) FROM tblRoles_RolePermissions")), 600)
                            Return Nothing
                        End Function)
