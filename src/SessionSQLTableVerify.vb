@@ -3,7 +3,7 @@ Imports System.Web
 
 Public Class SessionSQLTableVerify
 
-    Private Shared _FTOAdmin_IsVerified As String = Nothing
+    Private Shared _FTOAdmin_IsVerified As String = "FTOAdmin_IsVerified"
     ''' <summary>
     ''' Reads return String.Empty when nothing is stored, so callers can compare the value without
     ''' checking for Nothing.
