@@ -28,7 +28,12 @@ Public Class TableComparer
 				Dim strSQL As String = IO.File.ReadAllText(sqlFile.FullName)
 				' The marker "CREATE TABLE [dbo].[" is 20 characters long, so "CREATE TABLE
 				' [dbo].[Orders](" yields the table name "Orders", read up to the next "]".
-				Dim index1 As Integer = strSQL.IndexOf("CREATE TABLE [dbo].[") + Len("CREATE TABLE [dbo].[")
+				Dim index1 As Integer = strSQL.IndexOf("CREATE TABLE [dbo].[")
+				If index1 = -1 Then
+					estr = estr & sqlFile.Name & " sql file is incorrectly formatted." & vbCr & vbLf
+					Continue For
+				End If
+				index1 = index1 + Len("CREATE TABLE [dbo].[")
 
 				Dim index2 As Integer = strSQL.IndexOf("]", index1)
 				Dim TableName As String = strSQL.Substring(index1, index2 - index1)
