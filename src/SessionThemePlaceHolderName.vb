@@ -397,7 +397,7 @@ Public Class SessionThemePlaceHolderName
             ' Any failure in the Try block lands here, including a column that tblTheme lacks,
             ' since the reads above name each column. Response.End stops the request by throwing,
             ' so the Finally block still runs but the Return below is not reached.
-            MsgBox("The tblTheme does not exist, or has not been set up correctly." & "<BR><BR>" & ex.ToString)
+            System.Diagnostics.Trace.TraceError("The tblTheme does not exist, or has not been set up correctly." & "<BR><BR>" & ex.ToString)
             HttpContext.Current.Response.End()
         Finally
             ' This also runs on the early exit through Response.End, so the connection is closed
@@ -704,7 +704,7 @@ Public Class SessionThemePlaceHolderName
 
         Catch ex As Exception
 
-            MsgBox("The tblTheme does not exist, or has not been set up correctly." & "<BR><BR>" & ex.ToString)
+            System.Diagnostics.Trace.TraceError("The tblTheme does not exist, or has not been set up correctly." & "<BR><BR>" & ex.ToString)
             HttpContext.Current.Response.End()
         Finally
             objAdminConnection.Close()
