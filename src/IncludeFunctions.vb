@@ -144,6 +144,7 @@ Public Class IncludeFunctions
             cmd = New SqlCommand(MySQL, cn)
             cmd.Parameters.AddWithValue("CompanyId", frmCompanyId)
             cn.Open()
+            Try
             dr = cmd.ExecuteReader()
             '----------------------------------------------------
             If dr.Read() Then
@@ -158,9 +159,11 @@ Public Class IncludeFunctions
                 sLogOutTitle = HttpUtility.HtmlEncode(CStr(dr("LogOutTitle")))
                 sFTOTitle = HttpUtility.HtmlEncode(CStr(dr("FTOTitle")))
             End If
-            dr.Close()
-            dr = Nothing
-            cn.Close()
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                dr = Nothing
+                cn.Close()
+            End Try
             '----------------
             sMenu = CType(sMenu & "	<tr><td>" & vbCr, String)
             sMenu = CType(sMenu & "	<table class='menulink'  cellpadding='0' cellspacing='0' border='0' width = '100%'>" & vbCr, String)
@@ -843,6 +846,7 @@ Public Class IncludeFunctions
             '---------
             cn = New SqlConnection(strConnection)
             cn.Open()
+            Try
             cmd = New SqlCommand(MySQL, cn)
             cmd.Parameters.AddWithValue("StudentIdPrimary", StudentIdPrimary)
             cmd.Parameters.AddWithValue("Companyid", CompanyId)
@@ -856,9 +860,11 @@ Public Class IncludeFunctions
                 firstTime = False
             End While
 
-            dr.Close()
-            dr = Nothing
-            cn.Close()
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                dr = Nothing
+                cn.Close()
+            End Try
             cn = Nothing
         End If
         If firstTime = True Then
