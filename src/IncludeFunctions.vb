@@ -69,8 +69,8 @@ Public Class IncludeFunctions
         ' TOP BANNER
         sHeader = sHeader & "	<tr><td>" & vbCrLf
         sHeader = sHeader & "	<table width = '" & frmPageWidth & "' height = '100' bgcolor = " & SessionCompanyTheme.TitleImageBackColor & " border = '0' cellpadding = '0' cellspacing = '0'>" & vbCrLf
-        sHeader = sHeader & DisplayTitleAdminV1(CType("True", Boolean), frmPageWidth, frmPageTitle, SessionCompany.CompanyID, StudentIdPrimary)
-        sHeader = sHeader & DisplayRolesTabsV1(CType("True", Boolean), frmPageWidth, frmPageTitle, SessionCompany.CompanyID, StudentIdPrimary, RoleId)
+        sHeader = sHeader & DisplayTitleAdminV1(True, frmPageWidth, frmPageTitle, SessionCompany.CompanyID, StudentIdPrimary)
+        sHeader = sHeader & DisplayRolesTabsV1(True, frmPageWidth, frmPageTitle, SessionCompany.CompanyID, StudentIdPrimary, RoleId)
 
         sHeader = sHeader & "	</table>" & vbCrLf
         sHeader = sHeader & "	</td></tr>" & vbCrLf
@@ -165,13 +165,13 @@ Public Class IncludeFunctions
                 cn.Close()
             End Try
             '----------------
-            sMenu = CType(sMenu & "	<tr><td>" & vbCr, String)
-            sMenu = CType(sMenu & "	<table class='menulink'  cellpadding='0' cellspacing='0' border='0' width = '100%'>" & vbCr, String)
-            sMenu = CType(sMenu & "	<ul id='Topnav'>" & vbCr, String)
+            sMenu = sMenu & "	<tr><td>" & vbCr
+            sMenu = sMenu & "	<table class='menulink'  cellpadding='0' cellspacing='0' border='0' width = '100%'>" & vbCr
+            sMenu = sMenu & "	<ul id='Topnav'>" & vbCr
             '----------------
             If SessionConfigure.LawEnforcementConfigured And CBool(SessionStudentRole.RoleFTO) Then
                 If LCase(sSub) = "fto" Then
-                    sMenu = CType(sMenu & "		<li class='selectedlink'><a href='FTOMain.aspx?StudentIdPrimary=" & _
+                    sMenu = sMenu & "		<li class='selectedlink'><a href='FTOMain.aspx?StudentIdPrimary=" & _
                                                                 SessionCompany.StudentIdPrimary & _
                                                                 "&CompanyId=" & _
                                                                 frmCompanyId & _
@@ -181,9 +181,9 @@ Public Class IncludeFunctions
                                                                 sFTOTitle & _
                                                                 "' >" & _
                                                                 sFTOTitle & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "		<li class='activelink'><a href='FTOMain.aspx?StudentIdPrimary=" & _
+                    sMenu = sMenu & "		<li class='activelink'><a href='FTOMain.aspx?StudentIdPrimary=" & _
                                                                 SessionCompany.StudentIdPrimary & _
                                                                 "&CompanyId=" & _
                                                                 frmCompanyId & _
@@ -193,122 +193,122 @@ Public Class IncludeFunctions
                                                                 sFTOTitle & _
                                                                 "' >" & _
                                                                 sFTOTitle & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 End If
             End If
             If LCase(sSub) = LCase("MyCourses") Then
-                sMenu = CType(sMenu & "		<li class='selectedlink'><a href='../Students/StudentView.asp?sIncludeExclude=Exclude'  title = '" & _
+                sMenu = sMenu & "		<li class='selectedlink'><a href='../Students/StudentView.asp?sIncludeExclude=Exclude'  title = '" & _
                                                             sMyCoursesTitle & _
                                                             "' >" & _
                                                             sMyCoursesTitle & _
-                                                            "</a></li>" & vbCr, String)
+                                                            "</a></li>" & vbCr
             Else
-                sMenu = CType(sMenu & "		<li class='activelink'><a href='../Students/StudentView.asp?sIncludeExclude=Exclude'  title = '" & _
+                sMenu = sMenu & "		<li class='activelink'><a href='../Students/StudentView.asp?sIncludeExclude=Exclude'  title = '" & _
                                                             sMyCoursesTitle & _
                                                             "' >" & _
                                                             sMyCoursesTitle & _
-                                                            "</a></li>" & vbCr, String)
+                                                            "</a></li>" & vbCr
 
             End If
             '----------------
             If CBool(SessionStudentRole.RoleAllCourses) Then
                 If LCase(sSub) = LCase("AllCourses") Then
-                    sMenu = CType(sMenu & "		<li class='selectedlink'><a href='../Students/StudentEnroll.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='selectedlink'><a href='../Students/StudentEnroll.asp'  title = '" & _
                                                                 sAllCoursesTitle & _
                                                                 "' >" & _
                                                                 sAllCoursesTitle & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "		<li class='activelink'><a href='../Students/StudentEnroll.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='activelink'><a href='../Students/StudentEnroll.asp'  title = '" & _
                                                                 sAllCoursesTitle & _
                                                                 "' >" & _
                                                                 sAllCoursesTitle & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 End If
             End If
             '----------------
             If SessionConfigure.ClassroomConfigured And CBool(SessionStudentRole.RoleMySchedule) Then
                 If LCase(sSub) = LCase("Classroom") Then
-                    sMenu = CType(sMenu & "		<li class='selectedlink'><a href='../Students/StudentClassroomMonthViewB.asp?StudentId=" & sStudentId & "' title = '" & _
+                    sMenu = sMenu & "		<li class='selectedlink'><a href='../Students/StudentClassroomMonthViewB.asp?StudentId=" & sStudentId & "' title = '" & _
                                                                 sMyScheduleTitle & _
                                                                 "' >" & _
                                                                 sMyScheduleTitle & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "		<li class='activelink'><a href='../Students/StudentClassroomMonthViewB.asp?StudentId=" & sStudentId & "' title = '" & _
+                    sMenu = sMenu & "		<li class='activelink'><a href='../Students/StudentClassroomMonthViewB.asp?StudentId=" & sStudentId & "' title = '" & _
                                                                 sMyScheduleTitle & _
                                                                 "' >" & _
                                                                 sMyScheduleTitle & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 End If
             End If
             '----------------
             If CBool(SessionStudentRole.RoleMyTranscripts) Then
                 If LCase(sSub) = LCase("Transcripts") Then
-                    sMenu = CType(sMenu & "		<li class='selectedlink'><a href='../Students/StudentTranscripts.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='selectedlink'><a href='../Students/StudentTranscripts.asp'  title = '" & _
                                                                 Trim(sMyTranscriptsTitle) & _
                                                                 "' >" & _
                                                                 Trim(sMyTranscriptsTitle) & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "		<li class='activelink'><a href='../Students/StudentTranscripts.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='activelink'><a href='../Students/StudentTranscripts.asp'  title = '" & _
                                                                 Trim(sMyTranscriptsTitle) & _
                                                                 "' >" & _
                                                                 Trim(sMyTranscriptsTitle) & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 End If
             End If
             '----------------
             If CBool(SessionStudentRole.RoleMyDiscuss) Then
                 If LCase(sSub) = LCase("Discuss") Then
-                    sMenu = CType(sMenu & "		<li class='selectedlink'><a href='../Students/StudentDiscuss.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='selectedlink'><a href='../Students/StudentDiscuss.asp'  title = '" & _
                                                                 Trim(sDiscussTitle) & _
                                                                 "' >" & _
                                                                 Trim(sDiscussTitle) & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "		<li class='activelink'><a href='../Students/StudentDiscuss.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='activelink'><a href='../Students/StudentDiscuss.asp'  title = '" & _
                                                                 Trim(sDiscussTitle) & _
                                                                 "' >" & _
                                                                 Trim(sDiscussTitle) & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 End If
             End If
             If LCase(sSub) = LCase("Home") Then
-                sMenu = CType(sMenu & "		<li class='selectedlink'><a href='../Students/StudentHome.asp'  title = '" & _
+                sMenu = sMenu & "		<li class='selectedlink'><a href='../Students/StudentHome.asp'  title = '" & _
                                                             Trim(sHomeTitle) & _
                                                             "' >" & _
                                                             Trim(sHomeTitle) & _
-                                                            "</a></li>" & vbCr, String)
+                                                            "</a></li>" & vbCr
             Else
-                sMenu = CType(sMenu & "		<li class='activelink'><a href='../Students/StudentHome.asp'  title = '" & _
+                sMenu = sMenu & "		<li class='activelink'><a href='../Students/StudentHome.asp'  title = '" & _
                                                             Trim(sHomeTitle) & _
                                                             "' >" & _
                                                             Trim(sHomeTitle) & _
-                                                            "</a></li>" & vbCr, String)
+                                                            "</a></li>" & vbCr
             End If
             '----------------
             If CBool(SessionStudentRole.RoleMyProfile) Then
                 If LCase(sSub) = LCase("Password") Then
-                    sMenu = CType(sMenu & "		<li class='selectedlink'><a href='../Students/StudentMyProfile.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='selectedlink'><a href='../Students/StudentMyProfile.asp'  title = '" & _
                                                                 Trim(sMyProfileTitle) & _
                                                                 "' >" & _
                                                                 Trim(sMyProfileTitle) & _
-                                                                "</a></li>" & vbCr, String)
+                                                                "</a></li>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "		<li class='activelink'><a href='../Students/StudentMyProfile.asp'  title = '" & _
+                    sMenu = sMenu & "		<li class='activelink'><a href='../Students/StudentMyProfile.asp'  title = '" & _
                                                                Trim(sMyProfileTitle) & _
                                                                "' >" & _
                                                                Trim(sMyProfileTitle) & _
-                                                               "</a></li>" & vbCr, String)
+                                                               "</a></li>" & vbCr
                 End If
             End If
-            sMenu = CType(sMenu & "		<li class='activelink'><a href='../logout.asp'  title = '" & _
+            sMenu = sMenu & "		<li class='activelink'><a href='../logout.asp'  title = '" & _
                                                          Trim(sLogOutTitle) & _
                                                          "' >" & _
                                                          Trim(sLogOutTitle) & _
-                                                         "</a></li>" & vbCr, String)
-            sMenu = CType(sMenu & "	</tr>" & vbCr, String)
+                                                         "</a></li>" & vbCr
+            sMenu = sMenu & "	</tr>" & vbCr
             '----------------------------------------------------
         Else
             '----------------------------------------------------'
@@ -316,11 +316,11 @@ Public Class IncludeFunctions
             '----------------------------------------------------'
 
             '----------------------------------------------------
-            sMenu = CType(sMenu & "	<tr><td>" & vbCr, String)
-            sMenu = CType(sMenu & "	<table class='menulink'  cellpadding='0' cellspacing='0' border='0' width = '100%'>" & vbCr, String)
-            sMenu = CType(sMenu & "	<tr valign = 'top'><td>" & vbCr, String)
-            sMenu = CType(sMenu & "	<table cellpadding='1' cellspacing='0' border='0'>" & vbCr, String)
-            sMenu = CType(sMenu & "    <tr>" & vbCr, String)
+            sMenu = sMenu & "	<tr><td>" & vbCr
+            sMenu = sMenu & "	<table class='menulink'  cellpadding='0' cellspacing='0' border='0' width = '100%'>" & vbCr
+            sMenu = sMenu & "	<tr valign = 'top'><td>" & vbCr
+            sMenu = sMenu & "	<table cellpadding='1' cellspacing='0' border='0'>" & vbCr
+            sMenu = sMenu & "    <tr>" & vbCr
             '-----------------------------------------------
             ' ORGANIZATION
             '-----------------------------------------------
@@ -332,7 +332,7 @@ Public Class IncludeFunctions
                 (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleOrganization) = LCase("True")) Or _
                 (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleOrganization) = LCase("True")) Then
                 If LCase(sSub) = "organization" Then
-                    sMenu = CType(sMenu & "     <td><a href='" & _
+                    sMenu = sMenu & "     <td><a href='" & _
                           RelativeFolder & _
                            "Organization/AdminOrganization.aspx?CompanyId=" & _
                            SessionCompany.CompanyID & _
@@ -345,9 +345,9 @@ Public Class IncludeFunctions
                             "<img src='" & _
                             RelativeFolder & _
                               "images/menuarrow.gif' align='middle' border='0'/>" & _
-                            "&nbsp;Organization</a></td>" & vbCr, String)
+                            "&nbsp;Organization</a></td>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "     <td><a href='" & _
+                    sMenu = sMenu & "     <td><a href='" & _
                                  RelativeFolder & _
                                   "Organization/AdminOrganization.aspx?CompanyId=" & _
                                   SessionCompany.CompanyID & _
@@ -360,7 +360,7 @@ Public Class IncludeFunctions
                                    "<img src='" & _
                                     RelativeFolder & _
                                      "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                   "&nbsp;Organization</a></td>" & vbCr, String)
+                                   "&nbsp;Organization</a></td>" & vbCr
                 End If
             End If
 
@@ -375,7 +375,7 @@ Public Class IncludeFunctions
                 (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleStudents) = LCase("True")) Or _
                 (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleStudents) = LCase("True")) Then
                 If LCase(sSub) = "student" Then
-                    sMenu = CType(sMenu & "     <td><a href='" & _
+                    sMenu = sMenu & "     <td><a href='" & _
                                         RelativeFolder & _
                                          "StudentDetails/AdminStudentList.aspx?CompanyId=" & _
                                          SessionCompany.CompanyID & _
@@ -397,9 +397,9 @@ Public Class IncludeFunctions
                                               "<img src='" & _
                                             RelativeFolder & _
                                                 "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                              "&nbsp;Students</a></td>" & vbCr, String)
+                                              "&nbsp;Students</a></td>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "     <td><a href='" & _
+                    sMenu = sMenu & "     <td><a href='" & _
                                        RelativeFolder & _
                                         "StudentDetails/AdminStudentList.aspx?CompanyId=" & _
                                         SessionCompany.CompanyID & _
@@ -421,7 +421,7 @@ Public Class IncludeFunctions
                                             "<img src='" & _
                                                 RelativeFolder & _
                                                     "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                                "&nbsp;Students</a></td>" & vbCr, String)
+                                                "&nbsp;Students</a></td>" & vbCr
                 End If
             End If
 
@@ -465,7 +465,7 @@ Public Class IncludeFunctions
                     (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleCatalog) = LCase("True")) Or _
                     (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleCatalog) = LCase("True")) Then
                     If LCase(sSub) = "content" Then
-                        sMenu = CType(sMenu & "	<td><a href='" & _
+                        sMenu = sMenu & "	<td><a href='" & _
                                            RelativeFolder & _
                                             "Content/Content.aspx?CompanyId=" & _
                                             SessionCompany.CompanyID & _
@@ -477,9 +477,9 @@ Public Class IncludeFunctions
                                                "<img src='" & _
                                                 RelativeFolder & _
                                                 "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                                "&nbsp;Content</a></td>" & vbCr, String)
+                                                "&nbsp;Content</a></td>" & vbCr
                     Else
-                        sMenu = CType(sMenu & "	<td><a href='" & _
+                        sMenu = sMenu & "	<td><a href='" & _
                                             RelativeFolder & _
                                            "Content/Content.aspx?CompanyId=" & _
                                            SessionCompany.CompanyID & _
@@ -491,7 +491,7 @@ Public Class IncludeFunctions
                                               "<img src='" & _
                                              RelativeFolder & _
                                                  "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                                 "&nbsp;Content</a></td>" & vbCr, String)
+                                                 "&nbsp;Content</a></td>" & vbCr
                     End If
                 End If
             End If
@@ -508,17 +508,17 @@ Public Class IncludeFunctions
                     (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleCatalog) = LCase("True")) Or _
                     (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleCatalog) = LCase("True")) Then
                     If LCase(sSub) = "catalog" Then
-                        sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Catalog/AdminCatalog.asp' class='menulinkSelected'>" & _
+                        sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Catalog/AdminCatalog.asp' class='menulinkSelected'>" & _
                                   "<img src='" & _
                                  RelativeFolder & _
                                     "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                    "&nbspCatalog</a></td>" & vbCr, String)
+                                    "&nbspCatalog</a></td>" & vbCr
                     Else
-                        sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Catalog/AdminCatalog.asp' class='menulink'>" & _
+                        sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Catalog/AdminCatalog.asp' class='menulink'>" & _
                                   "<img src='" & _
                                  RelativeFolder & _
                                     "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                    "&nbspCatalog</a></td>" & vbCr, String)
+                                    "&nbspCatalog</a></td>" & vbCr
                     End If
                 End If
                 '-----------------------------------------------
@@ -532,17 +532,17 @@ Public Class IncludeFunctions
                     (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleCurriculum) = LCase("True")) Or _
                     (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleCurriculum) = LCase("True")) Then
                     If LCase(sSub) = "curriculum" Then
-                        sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Curriculum/AdminCurriculum.asp' class='menulinkSelected_wide'>" & _
+                        sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Curriculum/AdminCurriculum.asp' class='menulinkSelected_wide'>" & _
                                    "<img src='" & _
                                     RelativeFolder & _
                                         "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                        "&nbspCurriculum</a></td>" & vbCr, String)
+                                        "&nbspCurriculum</a></td>" & vbCr
                     Else
-                        sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Curriculum/AdminCurriculum.asp' class='menulink_wide'>" & _
+                        sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Curriculum/AdminCurriculum.asp' class='menulink_wide'>" & _
                                     "<img src='" & _
                                     RelativeFolder & _
                                         "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                        "&nbspCurriculum</a></td>" & vbCr, String)
+                                        "&nbspCurriculum</a></td>" & vbCr
                     End If
                 End If
             End If
@@ -556,17 +556,17 @@ Public Class IncludeFunctions
                 (LCase(SessionCompany.LoginType) = "instructor" And LCase(SessionInstructorRole.InstRoleLive) = LCase("True")) Then
                 If LCase(SessionConfigure.ClassroomConfigured) = LCase("True") Then
                     If LCase(sSub) = "live" Then
-                        sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Live/AdminClassroomMonthViewB.asp' class='menulinkSelected'>" & _
+                        sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Live/AdminClassroomMonthViewB.asp' class='menulinkSelected'>" & _
                                      "<img src='" & _
                                     RelativeFolder & _
                                         "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                        "&nbsp;Live</a></td>" & vbCr, String)
+                                        "&nbsp;Live</a></td>" & vbCr
                     Else
-                        sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Live/AdminClassroomMonthViewB.asp' class='menulink'>" & _
+                        sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Live/AdminClassroomMonthViewB.asp' class='menulink'>" & _
                                      "<img src='" & _
                                      RelativeFolder & _
                                      "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                     "&nbsp;Live</a></td>" & vbCr, String)
+                                     "&nbsp;Live</a></td>" & vbCr
                     End If
                 End If
             End If
@@ -585,17 +585,17 @@ Public Class IncludeFunctions
                 (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleEnroll) = LCase("True")) Or _
                 (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleEnroll) = LCase("True")) Then
                 If LCase(sSub) = "enroll" Then
-                    sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Enroll/AdminEnroll.asp?Sent=EnrollOption' class='menulinkSelected'>" & _
+                    sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Enroll/AdminEnroll.asp?Sent=EnrollOption' class='menulinkSelected'>" & _
                                   "<img src='" & _
                                     RelativeFolder & _
                                         "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                        "&nbsp;Enroll</a></td>" & vbCr, String)
+                                        "&nbsp;Enroll</a></td>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Enroll/AdminEnroll.asp?Sent=EnrollOption' class='menulink'>" & _
+                    sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Enroll/AdminEnroll.asp?Sent=EnrollOption' class='menulink'>" & _
                                   "<img src='" & _
                                  RelativeFolder & _
                                     "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                    "&nbsp;Enroll</a></td>" & vbCr, String)
+                                    "&nbsp;Enroll</a></td>" & vbCr
                 End If
             End If
             '-----------------------------------------------
@@ -609,17 +609,17 @@ Public Class IncludeFunctions
                 (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleTranscripts) = LCase("True")) Or _
                 (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleTranscripts) = LCase("True")) Then
                 If LCase(sSub) = "transcripts" Then
-                    sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Transcripts/AdminTranscripts.asp' class='menulinkSelected'>" & _
+                    sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Transcripts/AdminTranscripts.asp' class='menulinkSelected'>" & _
                                   "<img src='" & _
                                 RelativeFolder & _
                                      "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                    "&nbsp;Reports</a></td>" & vbCr, String)
+                                    "&nbsp;Reports</a></td>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "	<td><a href='Forward.aspx?Forward=/Transcripts/AdminTranscripts.asp' class='menulink'>" & _
+                    sMenu = sMenu & "	<td><a href='Forward.aspx?Forward=/Transcripts/AdminTranscripts.asp' class='menulink'>" & _
                                   "<img src='" & _
                              RelativeFolder & _
                                      "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                    "&nbsp;Reports</a></td>" & vbCr, String)
+                                    "&nbsp;Reports</a></td>" & vbCr
                 End If
 
             End If
@@ -635,7 +635,7 @@ Public Class IncludeFunctions
                     (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleFTO) = LCase("True")) Or _
                     (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleFTO) = LCase("True")) Then
                     If LCase(sSub) = "fto" Then
-                        sMenu = CType(sMenu & "	<td><a href='" & _
+                        sMenu = sMenu & "	<td><a href='" & _
                         RelativeFolder & _
                         "FTOAdmin/FTOMain.aspx?CompanyId=" & _
                             SessionCompany.CompanyID & _
@@ -649,9 +649,9 @@ Public Class IncludeFunctions
                                  "<img src='" & _
                                 RelativeFolder & _
                                 "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                 "&nbsp;FTO</a></td>" & vbCr, String)
+                                 "&nbsp;FTO</a></td>" & vbCr
                     Else
-                        sMenu = CType(sMenu & "	<td><a href='" & _
+                        sMenu = sMenu & "	<td><a href='" & _
                         RelativeFolder & _
                         "FTOAdmin/FTOMain.aspx?CompanyId=" & _
                             SessionCompany.CompanyID & _
@@ -665,7 +665,7 @@ Public Class IncludeFunctions
                                 "<img src='" & _
                                 RelativeFolder & _
                                 "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                "&nbsp;FTO</a></td>" & vbCr, String)
+                                "&nbsp;FTO</a></td>" & vbCr
                     End If
 
                 End If
@@ -697,7 +697,7 @@ Public Class IncludeFunctions
             If LCase(SessionCompany.LoginType) = "admin" And LCase(SessionAdminRole.RoleSetup) = LCase("True") Then
                 If GlobalVariables.SetupMenuType = "DOT_NET" Then
                     If LCase(sSub) = "setup" Then
-                        sMenu = CType(sMenu & "     <td><a href='" & _
+                        sMenu = sMenu & "     <td><a href='" & _
                                                RelativeFolder & _
                                                 "Setup/AdminSetup.aspx?CompanyId=" & _
                                                 SessionCompany.CompanyID & _
@@ -711,9 +711,9 @@ Public Class IncludeFunctions
                                                    "<img src='" & _
                                                     RelativeFolder & _
                                                     "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                                     "&nbsp;Setup</a></td>" & vbCr, String)
+                                                     "&nbsp;Setup</a></td>" & vbCr
                     Else
-                        sMenu = CType(sMenu & "     <td><a href='" & _
+                        sMenu = sMenu & "     <td><a href='" & _
                                               RelativeFolder & _
                                                 "Setup/AdminSetup.aspx?CompanyId=" & _
                                                 SessionCompany.CompanyID & _
@@ -727,7 +727,7 @@ Public Class IncludeFunctions
                                                      "<img src='" & _
                                                     RelativeFolder & _
                                                      "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                                    "&nbsp;Setup</a></td>" & vbCr, String)
+                                                    "&nbsp;Setup</a></td>" & vbCr
                     End If
                 ElseIf GlobalVariables.SetupMenuType = "ASP" Then
                     If LCase(sSub) = "setup" Then
@@ -756,7 +756,7 @@ Public Class IncludeFunctions
                 (LCase(SessionCompany.LoginType) = "fto" And LCase(SessionFTORole.FTORoleCreate) = LCase("True")) Or _
                 (LCase(SessionCompany.LoginType) = "supervisor" And LCase(SessionSupervisorRole.SupRoleCreate) = LCase("True")) Then
                 If LCase(sSub) = "create" Then
-                    sMenu = CType(sMenu & "     <td><a href='" & _
+                    sMenu = sMenu & "     <td><a href='" & _
                                             RelativeFolder & _
                                                 "Create2/Main.aspx?CompanyId=" & _
                                                 SessionCompany.CompanyID & _
@@ -770,9 +770,9 @@ Public Class IncludeFunctions
                                                  "<img src='" & _
                                                 RelativeFolder & _
                                                  "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                                 "&nbsp;Create</a></td>" & vbCr, String)
+                                                 "&nbsp;Create</a></td>" & vbCr
                 Else
-                    sMenu = CType(sMenu & "     <td><a href='" & _
+                    sMenu = sMenu & "     <td><a href='" & _
                                              RelativeFolder & _
                                                 "Create2/Main.aspx?CompanyId=" & _
                                                 SessionCompany.CompanyID & _
@@ -786,7 +786,7 @@ Public Class IncludeFunctions
                                                     "<img src='" & _
                                                     RelativeFolder & _
                                                     "images/menuarrow.gif' align='middle' border='0'/>" & _
-                                               "&nbsp;Create</a></td>" & vbCr, String)
+                                               "&nbsp;Create</a></td>" & vbCr
                 End If
             End If
 
@@ -825,11 +825,11 @@ Public Class IncludeFunctions
         cmdMonth = Nothing
         firstTime = True
 
-        sMenu = CType(sMenu & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- ''''''''''''''''''''''''''''''''Tabs'''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
-        sMenu = CType(sMenu & "	<tr><td>" & vbCrLf, String)
+        sMenu = sMenu & vbCrLf
+        sMenu = sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
+        sMenu = sMenu & "	<!-- ''''''''''''''''''''''''''''''''Tabs'''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
+        sMenu = sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
+        sMenu = sMenu & "	<tr><td>" & vbCrLf
         '-----------------------------------------------------------------
         If StudentIdPrimary <> String.Empty Then
             MySQL = "SELECT tblStudentRoles.RoleId, tblStudent.StudentId, tblRoles.RoleDefault, tblRoles.RoleName "
@@ -868,19 +868,19 @@ Public Class IncludeFunctions
             cn = Nothing
         End If
         If firstTime = True Then
-            sMenu = CType(sMenu & "	<div id='menu'>" & vbCrLf, String)
-            sMenu = CType(sMenu & "	<ul id='nav'>" & vbCrLf, String)
-            If bhelp = CType("True", Boolean) Then
-                sMenu = CType(sMenu & "		<li id='cont'><a href='javascript:helpWin()'>Help</a></li>" & vbCrLf, String)
+            sMenu = sMenu & "	<div id='menu'>" & vbCrLf
+            sMenu = sMenu & "	<ul id='nav'>" & vbCrLf
+            If bhelp = True Then
+                sMenu = sMenu & "		<li id='cont'><a href='javascript:helpWin()'>Help</a></li>" & vbCrLf
             End If
-            sMenu = CType(sMenu & "	</ul>" & vbCrLf, String)
-            sMenu = CType(sMenu & "	</div>" & vbCrLf, String)
-            sMenu = CType(sMenu & "	</td></tr>" & vbCrLf, String)
+            sMenu = sMenu & "	</ul>" & vbCrLf
+            sMenu = sMenu & "	</div>" & vbCrLf
+            sMenu = sMenu & "	</td></tr>" & vbCrLf
             '-----------------------------------------------------------------
         Else
-            sMenu = CType(sMenu & "	<div id='menu'>" & vbCrLf, String)
-            sMenu = CType(sMenu & "	<ul id='nav'>" & vbCrLf, String)
-            sMenu = CType(sMenu & "		<li id='home'><a href='../Students/StudentView.asp?LoginAs=Student'>Student</a></li>" & vbCrLf, String)
+            sMenu = sMenu & "	<div id='menu'>" & vbCrLf
+            sMenu = sMenu & "	<ul id='nav'>" & vbCrLf
+            sMenu = sMenu & "		<li id='home'><a href='../Students/StudentView.asp?LoginAs=Student'>Student</a></li>" & vbCrLf
             sDepartmentLabel = HttpUtility.HtmlEncode(SessionCompany.DepartmentLabel)
             sSectionLabel = HttpUtility.HtmlEncode(SessionCompany.SectionLabel)
             sGroupLabel = HttpUtility.HtmlEncode(SessionCompany.GroupLabel)
@@ -1028,15 +1028,15 @@ Public Class IncludeFunctions
                 Next
             End If
             '-----------------------------------------------------------------
-            If bhelp = CType("True", Boolean) Then
-                sMenu = CType(sMenu & "		<li id='help'><a href='javascript:helpWin()'>Help</a></li>" & vbCrLf, String)
+            If bhelp = True Then
+                sMenu = sMenu & "		<li id='help'><a href='javascript:helpWin()'>Help</a></li>" & vbCrLf
             End If
-            sMenu = CType(sMenu & "	</ul>" & vbCrLf, String)
-            sMenu = CType(sMenu & "	</div>" & vbCrLf, String)
-            sMenu = CType(sMenu & "	</td></tr>" & vbCrLf, String)
+            sMenu = sMenu & "	</ul>" & vbCrLf
+            sMenu = sMenu & "	</div>" & vbCrLf
+            sMenu = sMenu & "	</td></tr>" & vbCrLf
         End If
-        sMenu = CType(sMenu & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
+        sMenu = sMenu & vbCrLf
+        sMenu = sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
         Return sMenu
     End Function
 
@@ -1049,13 +1049,13 @@ Public Class IncludeFunctions
         Dim bStudentExists As Boolean
         sStudentID = String.Empty
         '----------------
-        sMenu = CType(sMenu & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- ''''''''''''''''''''''''''''''''Title''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
+        sMenu = sMenu & vbCrLf
+        sMenu = sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
+        sMenu = sMenu & "	<!-- ''''''''''''''''''''''''''''''''Title''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
+        sMenu = sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
         sMenu = sMenu & "	<title>" & HttpUtility.HtmlEncode(sPageTitle) & "</title>" & vbCrLf
-        sMenu = CType(sMenu & "	<tr><td>" & vbCrLf, String)
-        sMenu = CType(sMenu & "	<table cellpadding = '0' cellspacing = '0' border = '0'>" & vbCrLf, String)
+        sMenu = sMenu & "	<tr><td>" & vbCrLf
+        sMenu = sMenu & "	<table cellpadding = '0' cellspacing = '0' border = '0'>" & vbCrLf
         '-----------------------------------------------------------------
         Dim sImageFileName As String = "Top_banner.jpg"
         '----------------
@@ -1066,33 +1066,33 @@ Public Class IncludeFunctions
                 sMenu = sMenu & "	<tr><td width='" & sPageWidth & "' height= '110' background='" & SessionCompany.CompanyURL & "/" & sImageFileName & "' bgcolor='#99CC00' valign = 'bottom'>" & vbCrLf
             End If
             If Not SessionCompanyTheme.TitleTextURL = "" Then
-                sMenu = CType(sMenu & "	<a href='" & Session("TitleTextURL") & "'>" & vbCrLf, String)
+                sMenu = sMenu & "	<a href='" & Session("TitleTextURL") & "'>" & vbCrLf
                 sMenu = sMenu & "	<font face='verdana, arial' color='" & SessionCompanyTheme.TitleImageFontColor & "' size='4'><b>" & SessionCompanyTheme.TitleText & "</b></font>" & vbCrLf
-                sMenu = CType(sMenu & "	</a>" & vbCrLf, String)
+                sMenu = sMenu & "	</a>" & vbCrLf
             Else
                 sMenu = sMenu & "	<font face='verdana, arial' color='" & SessionCompanyTheme.TitleImageFontColor & "' size='4'><b>" & SessionCompanyTheme.TitleText & "</b></font>" & vbCrLf
             End If
-            sMenu = CType(sMenu & "	</td></tr>" & vbCrLf, String)
+            sMenu = sMenu & "	</td></tr>" & vbCrLf
         Else
             If Not SessionCompanyTheme.TitleImageBackColor = "" Then
                 sMenu = sMenu & "	<tr><td width ='" & sPageWidth & "' height = '80' bgcolor = '" & SessionCompanyTheme.TitleImageBackColor & "' valign = 'bottom'>" & vbCrLf
             Else
-                sMenu = CType(sMenu & "	<tr><td width ='" & sPageWidth & "' height = '80' bgcolor = '#99CC00' valign = 'bottom'>" & vbCrLf, String)
+                sMenu = sMenu & "	<tr><td width ='" & sPageWidth & "' height = '80' bgcolor = '#99CC00' valign = 'bottom'>" & vbCrLf
             End If
             If Not SessionCompanyTheme.TitleTextURL = "" Then
-                sMenu = CType(sMenu & "	<a href='" & Session("TitleTextURL") & "'>" & vbCrLf, String)
+                sMenu = sMenu & "	<a href='" & Session("TitleTextURL") & "'>" & vbCrLf
                 sMenu = sMenu & "	<font face='verdana, arial' color='" & SessionCompanyTheme.TitleImageFontColor & "' size='4'><b>" & SessionCompanyTheme.TitleText & "</b></font>" & vbCrLf
-                sMenu = CType(sMenu & "	</a>" & vbCrLf, String)
+                sMenu = sMenu & "	</a>" & vbCrLf
             Else
                 sMenu = sMenu & "	<font face='verdana, arial' color='" & SessionCompanyTheme.TitleImageFontColor & "' size='4'><b>" & SessionCompanyTheme.TitleText & "</b></font>" & vbCrLf
             End If
-            sMenu = CType(sMenu & "	</td></tr>" & vbCrLf, String)
+            sMenu = sMenu & "	</td></tr>" & vbCrLf
         End If
         '----------------
-        sMenu = CType(sMenu & "	</table>" & vbCrLf, String)
-        sMenu = CType(sMenu & "	</td></tr>" & vbCrLf, String)
-        sMenu = CType(sMenu & vbCrLf, String)
-        sMenu = CType(sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf, String)
+        sMenu = sMenu & "	</table>" & vbCrLf
+        sMenu = sMenu & "	</td></tr>" & vbCrLf
+        sMenu = sMenu & vbCrLf
+        sMenu = sMenu & "	<!-- '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' -->" & vbCrLf
         Return sMenu
     End Function
 
