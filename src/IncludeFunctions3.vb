@@ -342,15 +342,15 @@ Public Class IncludeFunctions3
                     RoleName = dr1.Item("RoleName")
                 End While
             End If
-            Dim currentWith As Integer = RoleName.Length
+            Dim currentWidth As Integer = RoleName.Length
             If (RoleName.Length > 6 And RoleName.Length <= 11) Then
-                currentWith = RoleName.Length * 11 + 5
+                currentWidth = RoleName.Length * 11 + 5
             ElseIf (RoleName.Length > 11) Then
 
-                currentWith = RoleName.Length * 10 - 5
+                currentWidth = RoleName.Length * 10 - 5
 
             Else
-                currentWith = 75
+                currentWidth = 75
             End If
 
             If Not IsPostBack Then
@@ -380,7 +380,7 @@ Public Class IncludeFunctions3
                     titemtemp.Font.Bold = True
                     titemtemp.Style.Add("font-family", "Verdana")
                     titemtemp.Style.Add("font-size", "13px")
-                    titemtemp.Width = Unit.Pixel(currentWith)
+                    titemtemp.Width = Unit.Pixel(currentWidth)
                     rolesRadMenu.Items.Add(titemtemp)
                     pForm.Controls.Add(rolesRadMenu)
 
