@@ -1,6 +1,6 @@
 Imports NUnit.Framework
 
-''' <summary>J4, J6, J7, J8: the style block and the V1, V2 and V3 headers.</summary>
+''' <summary>The style block and the V1, V2 and V3 headers.</summary>
 Public Class HeaderTests
 
     Private Shared Sub Site()

@@ -1,6 +1,6 @@
 Imports NUnit.Framework
 
-''' <summary>J5, J11, J12: the current role, the role tables and the default permission set.</summary>
+''' <summary>The current role, the role tables and the default permission set.</summary>
 Public Class RoleTests
 
     Private Shared Sub Student()

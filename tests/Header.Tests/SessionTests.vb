@@ -1,6 +1,6 @@
 Imports NUnit.Framework
 
-''' <summary>J1, J2, J3, J9, J13: the session loaders, the login id and the page queries.</summary>
+''' <summary>The session loaders, the login id and the page queries.</summary>
 Public Class SessionTests
 
     <Test>

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports NUnit.Framework
 
-''' <summary>J10: table scripts in a folder against the deployed database.</summary>
+''' <summary>Table scripts in a folder against the deployed database.</summary>
 Public Class TableComparerTests
 
     <Test>
