@@ -2258,10 +2258,9 @@ Public Class HeaderMenu
             cmd1.commandtext = "SELECT StudentId FROM tblStudent WHERE StudentIdPrimary = @StudentIdPrimary AND CompanyId = @CompanyId"
             cmd1.Parameters.AddWithValue("@StudentIdPrimary", StudentIdPrimary)
             cmd1.Parameters.AddWithValue("@CompanyId", CompanyId)
-            Dim oStudentId = cmd1.ExecuteScalar
-            SessionCompany.StudentId = oStudentId
+            SessionCompany.StudentId = cmd1.ExecuteScalar
             ' The delete and insert below key on the student id found here.
-            sStudentId = Convert.ToString(oStudentId)
+            sStudentId = SessionCompany.StudentId
         End If
         ' The Finally closes cn1 even if either lookup throws, so the next method that opens it
         ' on this instance can still do so.
