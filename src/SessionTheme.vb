@@ -298,10 +298,10 @@ Public Class SessionTheme
             End If
 
         Catch ex As Exception
-            ' The message includes ex.ToString, so the exception type, message and stack trace are
-            ' written into the page.
-            TheError = "The tblTheme does not exist, or has not been set up corectly." _
-                & "<BR><BR>" & ex.ToString
+            ' The page gets the message alone; the exception text goes to the trace, as in
+            ' HeaderMenu.
+            TheError = "The tblTheme does not exist, or has not been set up corectly."
+            System.Diagnostics.Trace.TraceError(TheError & "<BR><BR>" & ex.ToString)
             HttpContext.Current.Response.Write(TheError)
             ' Response.End aborts the request by throwing. The Finally block still closes the
             ' reader, but nothing after End Try runs. On a database failure the visitor sees only

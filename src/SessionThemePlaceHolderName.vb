@@ -252,7 +252,7 @@ Public Class SessionThemePlaceHolderName
                 sSQL = "SELECT * From tblTheme Where ThemeAssign = 'all' and CompanyId = @CompanyId"
 
                 oCmd = New SqlCommand(sSQL, objAdminConnection)
-                oCmd.Parameters.AddWithValue("CompanyId", SessionCompany.CompanyID)
+                oCmd.Parameters.AddWithValue("CompanyId", nCompanyId)
                 sReader2 = oCmd.ExecuteReader
 
                 If sReader2.Read Then

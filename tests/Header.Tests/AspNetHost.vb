@@ -12,6 +12,9 @@ Public Class AspNetHost
 
     Private Shared host As AspNetHost
 
+    ''' <summary>What the current request has written to its page.</summary>
+    Public Shared Output As StringWriter
+
     Public Shared Function Run(body As Func(Of Object)) As Object
         If host Is Nothing Then
             Dim output As String = Path.GetDirectoryName(GetType(AspNetHost).Assembly.Location)
@@ -27,7 +30,8 @@ Public Class AspNetHost
     End Function
 
     Public Function Invoke(body As Func(Of Object)) As Object
-        Dim context As New HttpContext(New SimpleWorkerRequest("Default.aspx", "", New StringWriter()))
+        Output = New StringWriter()
+        Dim context As New HttpContext(New SimpleWorkerRequest("Default.aspx", "", Output))
         SessionStateUtility.AddHttpSessionStateToContext(context, New HttpSessionStateContainer("s1", New SessionStateItemCollection(), New HttpStaticObjectsCollection(), 20, True, HttpCookieMode.UseCookies, SessionStateMode.InProc, False))
         HttpContext.Current = context
         Try

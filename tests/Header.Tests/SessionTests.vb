@@ -1,3 +1,5 @@
+Imports System.IO
+Imports System.Web
 Imports NUnit.Framework
 
 ''' <summary>The session loaders, the login id and the page queries.</summary>
@@ -76,6 +78,8 @@ Public Class SessionTests
                            SessionCompanyTheme.AssignVariables("7", "Instructor")
                            Assert.AreEqual("#111111", SessionCompanyTheme.AppearTableLineInverseColor)
                            Assert.AreEqual("Everyone", SessionCompanyTheme.TitleText)
+                           SessionThemePlaceHolderName.AssignVariables(7, "Instructor")
+                           Assert.AreEqual("People", SessionThemePlaceHolderName.StudentListNameforStudents)
 
                            Db.Exec("DELETE FROM tblTheme")
                            SessionCompany.AssignVariablesV2("7", "Instructor")
@@ -85,6 +89,22 @@ Public Class SessionTests
                            Assert.AreEqual("1000", SessionTheme.PageWidth)
                            SessionCompanyTheme.AssignVariables("7", "Instructor")
                            Assert.AreEqual("#F4F3EE", SessionCompanyTheme.AppearTableLineInverseColor)
+                           Return Nothing
+                       End Function)
+    End Sub
+
+    <Test>
+    Public Sub ThemeErrorPageShowsNoExceptionText()
+        AspNetHost.Run(Function()
+                           Db.Exec("DROP TABLE tblTheme")
+                           Try
+                               SessionTheme.AssignVariables("7", "Supervisor")
+                           Finally
+                               Db.Exec(File.ReadAllText(Path.Combine(Db.SchemaFolder(), "tblTheme.sql")))
+                           End Try
+                           HttpContext.Current.Response.Flush()
+                           StringAssert.Contains("The tblTheme does not exist, or has not been set up corectly.", AspNetHost.Output.ToString())
+                           StringAssert.DoesNotContain("Exception", AspNetHost.Output.ToString())
                            Return Nothing
                        End Function)
     End Sub
