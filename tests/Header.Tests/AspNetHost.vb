@@ -13,7 +13,7 @@ Public Class AspNetHost
     Private Shared host As AspNetHost
 
     ''' <summary>What the current request has written to its page.</summary>
-    Public Shared Output As StringWriter
+    Public Shared Page As StringWriter
 
     Public Shared Function Run(body As Func(Of Object)) As Object
         If host Is Nothing Then
@@ -30,8 +30,8 @@ Public Class AspNetHost
     End Function
 
     Public Function Invoke(body As Func(Of Object)) As Object
-        Output = New StringWriter()
-        Dim context As New HttpContext(New SimpleWorkerRequest("Default.aspx", "", Output))
+        Page = New StringWriter()
+        Dim context As New HttpContext(New SimpleWorkerRequest("Default.aspx", "", Page))
         SessionStateUtility.AddHttpSessionStateToContext(context, New HttpSessionStateContainer("s1", New SessionStateItemCollection(), New HttpStaticObjectsCollection(), 20, True, HttpCookieMode.UseCookies, SessionStateMode.InProc, False))
         HttpContext.Current = context
         Try

@@ -103,8 +103,8 @@ Public Class SessionTests
                                Db.Exec(File.ReadAllText(Path.Combine(Db.SchemaFolder(), "tblTheme.sql")))
                            End Try
                            HttpContext.Current.Response.Flush()
-                           StringAssert.Contains("The tblTheme does not exist, or has not been set up corectly.", AspNetHost.Output.ToString())
-                           StringAssert.DoesNotContain("Exception", AspNetHost.Output.ToString())
+                           StringAssert.Contains("The tblTheme does not exist, or has not been set up corectly.", AspNetHost.Page.ToString())
+                           StringAssert.DoesNotContain("Exception", AspNetHost.Page.ToString())
                            Return Nothing
                        End Function)
     End Sub
